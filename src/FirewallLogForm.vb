@@ -96,10 +96,10 @@ Public Class FirewallLogForm
         ToolStripStatusLabel2.Visible = False
 
         ' Set datasource for services and protocols datagridviews in frmSettings
-        My.Forms.frmSettings.DataGridViewServices.DataSource = loadServices()
+        My.Forms.SettingsForm.DataGridViewServices.DataSource = loadServices()
         ' Both settings grids are bound only here, so the services and protocols files are read
         ' once at startup. Changes to those files take effect after a restart.
-        My.Forms.frmSettings.DataGridViewProtocols.DataSource = loadProtocols()
+        My.Forms.SettingsForm.DataGridViewProtocols.DataSource = loadProtocols()
 
         ' ADDING THE COLUMNS TO TABLE
         Dim cols() As Object = {"Date", "Time", "Action", "Protocol", "Src-IP", "Dst-IP", "Src-Port", "Dst-Port", "Size", "TCPFlags", "TCPSYN", "TCPACK", "TCPWIN", "ICMPType", "ICMPCode", "Info", "Path"}
@@ -306,6 +306,16 @@ Public Class FirewallLogForm
                 DirectionExclusions.Add("RECEIVE")
             End If
 
+            If My.Settings.usrExclForward = True Then
+                exclusionList = exclusionList & " FORWARD,"
+                DirectionExclusions.Add("FORWARD")
+            End If
+
+            If My.Settings.usrExclUnknown = True Then
+                exclusionList = exclusionList & " UNKNOWN,"
+                DirectionExclusions.Add("UNKNOWN")
+            End If
+
             If My.Settings.usrExclDrop = True Then
                 exclusionList = exclusionList & " DROP,"
                 ActionExclusions.Add("DROP")
@@ -387,7 +397,7 @@ Public Class FirewallLogForm
 
         Dim grQueryResult1 = From row In tblBase2
                              Group By key = row("Protocol") & "-" & row("Dst-port") Into total = Count()
-                             Select New With {.protoport = key, .packetcount = total}
+                             Select protoport = key, packetcount = total
                              Order By packetcount Descending
                              Take 10
 
@@ -417,7 +427,7 @@ Public Class FirewallLogForm
         ' appear in tblBase2.
         Dim grQueryResult2 = (From row In tblBase2
                               Group By Key = row("Src-IP").ToString Into Count()
-                              Select New With {.SrcIP = Key, .PacketCount = Count}
+                              Select SrcIP = Key, PacketCount = Count
                               Order By PacketCount Descending
                              ).Take(10)
 
@@ -437,7 +447,7 @@ Public Class FirewallLogForm
 
         Dim grQueryResult2 = (From row In tblBase2
                               Group By Key = row("Src-IP").ToString & " - " & row("Protocol").ToString & "/" & row("Dst-port") Into Count()
-                              Select New With {.Conversation = Key, .PacketCount = Count}
+                              Select Conversation = Key, PacketCount = Count
                               Order By PacketCount Descending
                              ).Take(10)
 
@@ -465,7 +475,7 @@ Public Class FirewallLogForm
                                  On row("Protocol") Equals row2("ProtoCode")
                              Group By key = row("Protocol"), descrip = row2("ProtoDescription")
                              Into total = Count()
-                             Select New With {.protocol = key, .packetcount = total, .description = descrip}
+                             Select protocol = key, packetcount = total, description = descrip
                              Order By packetcount Descending
                              Take 10
 
@@ -480,7 +490,7 @@ Public Class FirewallLogForm
                                  On row("Protocol") Equals row2("ProtoNum").ToString
                              Group By key = row("Protocol"), descrip = row2("ProtoDescription")
                              Into total = Count()
-                             Select New With {.protocol = key, .packetcount = total, .description = descrip}
+                             Select protocol = key, packetcount = total, description = descrip
                              Order By packetcount Descending
                              Take 10
 
@@ -656,8 +666,8 @@ Public Class FirewallLogForm
             DataGridView3.DataSource = Nothing
             DataGridView4.Columns.Clear()
             DataGridView4.DataSource = Nothing
-            My.Forms.frmSettings.DataGridViewSuggestions.Columns.Clear()
-            My.Forms.frmSettings.DataGridViewSuggestions.DataSource = Nothing
+            My.Forms.SettingsForm.DataGridViewSuggestions.Columns.Clear()
+            My.Forms.SettingsForm.DataGridViewSuggestions.DataSource = Nothing
 
             ' Step 1
             ToolStripProgressBar1.Value = ToolStripProgressBar1.Value + 1
@@ -671,7 +681,7 @@ Public Class FirewallLogForm
             DataGridView2.DataSource = BuildSourceSummary()
             DataGridView3.DataSource = BuildConversationSummary()
             DataGridView4.DataSource = BuildProtocolSummary()
-            My.Forms.frmSettings.DataGridViewSuggestions.DataSource = BuildSuggestions()
+            My.Forms.SettingsForm.DataGridViewSuggestions.DataSource = BuildSuggestions()
             BindCharts()
 
             '------ Process DNS if selected -----------
@@ -715,23 +725,23 @@ Public Class FirewallLogForm
 
     Private Sub ConfigureSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServicesToolStripMenuItem.Click
         ' Each entry point selects a tab on the shared settings form before showing it modally.
-        My.Forms.frmSettings.TabControl1.SelectedTab = My.Forms.frmSettings.TabPage1
-        My.Forms.frmSettings.ShowDialog()
+        My.Forms.SettingsForm.TabControl1.SelectedTab = My.Forms.SettingsForm.TabPage1
+        My.Forms.SettingsForm.ShowDialog()
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-        My.Forms.frmSettings.TabControl1.SelectedTab = My.Forms.frmSettings.TabPage3
-        My.Forms.frmSettings.ShowDialog()
+        My.Forms.SettingsForm.TabControl1.SelectedTab = My.Forms.SettingsForm.TabPage3
+        My.Forms.SettingsForm.ShowDialog()
     End Sub
 
     Private Sub SuggestionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SuggestionsToolStripMenuItem.Click
-        My.Forms.frmSettings.TabControl1.SelectedTab = My.Forms.frmSettings.TabPage4
-        My.Forms.frmSettings.ShowDialog()
+        My.Forms.SettingsForm.TabControl1.SelectedTab = My.Forms.SettingsForm.TabPage4
+        My.Forms.SettingsForm.ShowDialog()
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picSuggestions.Click
-        My.Forms.frmSettings.TabControl1.SelectedTab = My.Forms.frmSettings.TabPage4
-        My.Forms.frmSettings.ShowDialog()
+        My.Forms.SettingsForm.TabControl1.SelectedTab = My.Forms.SettingsForm.TabPage4
+        My.Forms.SettingsForm.ShowDialog()
     End Sub
 
     '------------------ DNS Lookup Function ---------
@@ -880,7 +890,7 @@ Public Class FirewallLogForm
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         ToolStripStatusLabel1.Text = "Closing ..."
         Refresh()
-        My.Forms.frmSettings.Close()
+        My.Forms.SettingsForm.Close()
         Me.Close()
 
     End Sub
@@ -892,8 +902,8 @@ Public Class FirewallLogForm
 
     Private Sub Form1_Move(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Move
         ' The settings form follows this one at a 100-pixel offset.
-        My.Forms.frmSettings.Left = Me.Left + 100
-        My.Forms.frmSettings.Top = Me.Top + 100
+        My.Forms.SettingsForm.Left = Me.Left + 100
+        My.Forms.SettingsForm.Top = Me.Top + 100
     End Sub
 
     Private Sub Form1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -919,19 +929,19 @@ Public Class FirewallLogForm
     End Sub
 
     Private Sub ToolStripStatusLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel1.Click
-        My.Forms.frmSettings.TabControl1.SelectedTab = My.Forms.frmSettings.TabPage1
-        My.Forms.frmSettings.ShowDialog()
+        My.Forms.SettingsForm.TabControl1.SelectedTab = My.Forms.SettingsForm.TabPage1
+        My.Forms.SettingsForm.ShowDialog()
     End Sub
 
     Private Sub ToolStripStatusLabel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel2.Click
-        My.Forms.frmSettings.TabControl1.SelectedTab = My.Forms.frmSettings.TabPage4
-        My.Forms.frmSettings.ShowDialog()
+        My.Forms.SettingsForm.TabControl1.SelectedTab = My.Forms.SettingsForm.TabPage4
+        My.Forms.SettingsForm.ShowDialog()
     End Sub
 
 
     Private Sub lblConfigureSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblConfigureSettings.Click
-        My.Forms.frmSettings.TabControl1.SelectedTab = My.Forms.frmSettings.TabPage1
-        My.Forms.frmSettings.ShowDialog()
+        My.Forms.SettingsForm.TabControl1.SelectedTab = My.Forms.SettingsForm.TabPage1
+        My.Forms.SettingsForm.ShowDialog()
     End Sub
 
     Private Sub tmrMin_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrMin.Tick

@@ -5,8 +5,13 @@ Public Class SettingsForm
 
     Private Sub frmSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' StartPosition is Manual, so this offset from the main form takes effect.
-        Me.Left = Form1.Left + 100
-        Me.Top = Form1.Top + 100
+        Me.Left = FirewallLogForm.Left + 100
+        Me.Top = FirewallLogForm.Top + 100
+        ' Under Mono the window is made anew at each ShowDialog, and the page that was in front when
+        ' it last closed stays over the tab that was chosen since, so only the chosen page is shown.
+        For Each page As TabPage In TabControl1.TabPages
+            If page IsNot TabControl1.SelectedTab Then page.Hide()
+        Next
 
         rdoDetectLog.Checked = My.Settings.usrUseDetectedLog
         rdoBrowseLog.Checked = Not (My.Settings.usrUseDetectedLog)
@@ -34,15 +39,15 @@ Public Class SettingsForm
         lblSupport.Text = "http://www.toolvendor.example"
 
         txtInfo.Text = "App Version: " & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString & "." & My.Application.Info.Version.Build.ToString & "." & My.Application.Info.Version.Revision.ToString & vbCrLf & "Windows Version: " & XPVersion & vbCrLf & "Copyright 2006-2010 Toolvendor Software. All rights reserved." & vbCrLf
-        txtInfo.Text = txtInfo.Text & "App Path: " & Form1.ApplicationPath & vbCrLf
-        txtInfo.Text = txtInfo.Text & "Temp Path: " & Form1.strUserTempPath & vbCrLf
+        txtInfo.Text = txtInfo.Text & "App Path: " & FirewallLogForm.AppDirectory & vbCrLf
+        txtInfo.Text = txtInfo.Text & "Temp Path: " & FirewallLogForm.TempDirectory & vbCrLf
     End Sub
 
     Private Sub DetectLog()
         Dim strDetectedFolder As String
         Dim Proc As New Process
         Dim objNETSH As Object
-        Dim TempFile As String = Form1.strUserTempPath & "netsh_output.txt"
+        Dim TempFile As String = FirewallLogForm.TempDirectory & "netsh_output.txt"
         Dim objNetshFile As Object 'StreamReader
         Dim strLine As Object
         strDetectedFolder = ""
@@ -120,7 +125,7 @@ Public Class SettingsForm
     ''' My.Settings is only written in cmdOK_Click, so Cancel leaves the saved settings unchanged.
     ''' </summary>
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
@@ -143,23 +148,23 @@ Public Class SettingsForm
         My.Settings.usrLogFileName = txtLogName.Text
         ' An empty path disables Run on the main form and shows its configure prompt.
         If My.Settings.usrLogFileName.ToString = "" Then
-            Form1.RunToolStripMenuItem.Enabled = False
-            Form1.lblConfigureSettings.Visible = True
+            FirewallLogForm.RunToolStripMenuItem.Enabled = False
+            FirewallLogForm.lblConfigureSettings.Visible = True
         Else
 
-            Form1.RunToolStripMenuItem.Enabled = True
-            Form1.lblConfigureSettings.Visible = False
+            FirewallLogForm.RunToolStripMenuItem.Enabled = True
+            FirewallLogForm.lblConfigureSettings.Visible = False
         End If
 
         My.Settings.usrUseDNS = chkUseDNS.Checked
         My.Settings.usrUseRefresh = chkUseRefresh.Checked
         ' The main form's timer follows the box at once, not only on the next start.
         If chkUseRefresh.Checked = True Then
-            Form1.tmrMin.Enabled = True
+            FirewallLogForm.tmrMin.Enabled = True
         Else
-            Form1.tmrMin.Enabled = False
+            FirewallLogForm.tmrMin.Enabled = False
         End If
-        Me.Hide()
+        Me.Close()
 
     End Sub
 
@@ -177,12 +182,18 @@ Public Class SettingsForm
     End Sub
 
     Private Sub lblSupport_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblSupport.LinkClicked
-        System.Diagnostics.Process.Start("http://www.toolvendor.example")
+        ' Mono 6 no longer hands an address to the system's browser (it looks for a program of
+        ' that name and throws), so off Windows the address goes to xdg-open, the system's opener.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", "http://www.toolvendor.example")
+        Else
+            System.Diagnostics.Process.Start("http://www.toolvendor.example")
+        End If
         'launch webpage
     End Sub
 
     Private Sub WebBrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Form1.ToolStripStatusLabel2.Visible = False
+        FirewallLogForm.ToolStripStatusLabel2.Visible = False
     End Sub
 
     ''' <summary>
@@ -286,8 +297,8 @@ Public Class SettingsForm
             If DataGridViewSuggestions.ColumnCount > 1 Then
                 ' Columns get 10% and 90% of the space left after the scrollbar and 6 pixels. For
                 ' example, a width of 660 with a scrollbar of 17 leaves 637, giving 64 and 573.
-                DataGridViewSuggestions.Columns(0).Width = CInt(0.1 * (DataGridViewSuggestions.Width - Form1.ScrollBarWidth - 6))
-                DataGridViewSuggestions.Columns(1).Width = CInt(0.9 * (DataGridViewSuggestions.Width - Form1.ScrollBarWidth - 6))
+                DataGridViewSuggestions.Columns(0).Width = CInt(0.1 * (DataGridViewSuggestions.Width - FirewallLogForm.ScrollBarWidth - 6))
+                DataGridViewSuggestions.Columns(1).Width = CInt(0.9 * (DataGridViewSuggestions.Width - FirewallLogForm.ScrollBarWidth - 6))
             End If
         End If
         GridNum = GridNum + 1

@@ -2,7 +2,9 @@ Option Strict On
 Option Explicit On
 
 
-Partial Friend Class WinFormsApp
+Namespace My
+
+Partial Friend Class MyApplication
     Inherits Global.Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
 
     '''<summary>
@@ -22,3 +24,5 @@ Partial Friend Class WinFormsApp
         Me.MainForm = Global.Analysis.FirewallLogForm
     End Sub
 End Class
+
+End Namespace

@@ -1,4 +1,6 @@
-Partial Friend Class WinFormsApp
+Namespace My
+
+Partial Friend Class MyApplication
 
     Private Sub App_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
         ' Any logging failure is swallowed so this handler never throws.
@@ -13,3 +15,5 @@ Partial Friend Class WinFormsApp
     End Sub
 
 End Class
+
+End Namespace
