@@ -103,7 +103,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Sub New()
             Series = New SeriesCollection(Me)
             BackColor = Color.White
-            DoubleBuffered = True
             SetStyle(ControlStyles.ResizeRedraw, True)
         End Sub
 

@@ -19,7 +19,8 @@ Public Class MainWindowTests
                          Row("DROP", "TCP", "10.0.0.5", "4002", "445"),
                          Row("DROP", "TCP", "10.0.0.6", "4003", "3389"),
                          Row("ALLOW", "UDP", "10.0.0.7", "5353", "53", "SEND"),
-                         Row("DROP", "47", "10.0.0.8", "-", "-")))
+                         Row("DROP", "47", "10.0.0.8", "-", "-"),
+                         Row("DROP", "TCP", "10.0.0.9", "4004", "80") & " 18th-field"))
         Run(Sub()
                 Assert.Equal(5, Cells(MainForm.DataGridView0).Count)
                 Assert.Equal({"TCP-445|2|microsoft-ds - Microsoft Naked CIFS", "TCP-3389|1|ms-wbt-server", "UDP-53|1|domain", "47--|1|"}, Cells(MainForm.DataGridView1))
@@ -34,6 +35,24 @@ Public Class MainWindowTests
                 Assert.Equal({"TCP", "UDP", "47"}, MainForm.Chart4.Series("Default").Points.Select(Function(p) p.AxisLabel))
                 Assert.Equal("Ready. Excluding: (Analysing 5 of 5 rows)", MainForm.ToolStripStatusLabel1.Text)
                 Assert.True(MainForm.pnlMain.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EachSummaryKeepsItsTopTen()
+        Start()
+        Dim rows As New List(Of String)
+        For i As Integer = 1 To 12
+            For j As Integer = 1 To i
+                rows.Add(Row("DROP", "TCP", "10.0.1." & i, "5000", (1000 + i).ToString()))
+            Next
+        Next
+        Analyse(WriteLog(rows.ToArray()))
+        Run(Sub()
+                Assert.Equal(Enumerable.Range(3, 10).Reverse().Select(Function(i) "TCP-" & (1000 + i) & "|" & i & "|"), Cells(MainForm.DataGridView1))
+                Assert.Equal(Enumerable.Range(3, 10).Reverse().Select(Function(i) "10.0.1." & i & "|" & i), Cells(MainForm.DataGridView2))
+                Assert.Equal(10, Cells(MainForm.DataGridView3).Count)
+                Assert.Equal(10, MainForm.Chart1.Series("Default").Points.Count)
             End Sub)
     End Sub
 
@@ -92,6 +111,7 @@ Public Class MainWindowTests
                 InSettings(Sub() MainForm.SuggestionsToolStripMenuItem.PerformClick(),
                            Sub(dialog)
                                Assert.Same(dialog.TabPage4, dialog.TabControl1.SelectedTab)
+                               Assert.True(dialog.TabPage4.Visible And Not dialog.TabPage1.Visible)
                                dialog.cmdCancel.PerformClick()
                            End Sub)
             End Sub)

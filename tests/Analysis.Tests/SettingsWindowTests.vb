@@ -12,6 +12,7 @@ Public Class SettingsWindowTests
         Configure(log)
         Run(Sub()
                 Assert.Equal(log, My.Settings.usrLogFileName)
+                Assert.True(MainForm.Enabled)
                 Assert.True(MainForm.RunToolStripMenuItem.Enabled)
                 Assert.False(MainForm.lblConfigureSettings.Visible)
 

@@ -157,3 +157,21 @@ Friend Module Ui
     End Function
 
 End Module
+
+''' <summary>The form tests share the one forms thread; their windows are disposed at the end.</summary>
+<CollectionDefinition("forms")>
+Public Class FormsCollection
+    Implements ICollectionFixture(Of OpenWindows)
+End Class
+
+Public Class OpenWindows
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Run(Sub()
+                For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    form.Dispose()
+                Next
+            End Sub)
+    End Sub
+End Class
