@@ -37,12 +37,16 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub SettingsAreSavedWhenTheProgramExits()
-        Run(Sub() If My.MyProject.Forms.m_FirewallLogForm IsNot Nothing Then MainForm.Close())
+        Dim title As String = ""
+        Run(Sub()
+                title = MainForm.Text
+                MainForm.Close()
+            End Sub)
         Dim home As String = NewFolder()
         Using program As Process = StartProgram(home)
             Dim window As String = ""
             For i As Integer = 1 To 100
-                Dim search As New Process With {.StartInfo = New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^Win Firewall Log Analyser$""") With {.UseShellExecute = False, .RedirectStandardOutput = True}}
+                Dim search As New Process With {.StartInfo = New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^" & title & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True}}
                 search.Start()
                 window = search.StandardOutput.ReadToEnd().Trim()
                 If window <> "" Then Exit For

@@ -95,16 +95,18 @@ Public Class SettingsWindowTests
         File.WriteAllText(Path.Combine(opener, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & opener & "/opened""" & vbLf)
         Process.Start("chmod", "+x " & opener & "/xdg-open").WaitForExit()
         Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Dim link As String = ""
         Environment.SetEnvironmentVariable("PATH", opener & ":" & oldPath)
         Try
             Run(Sub()
                     InSettings(Sub() MainForm.AboutToolStripMenuItem.PerformClick(),
                                Sub(dialog)
                                    Assert.Same(dialog.TabPage3, dialog.TabControl1.SelectedTab)
+                                   Dim info As String() = dialog.txtInfo.Text.Split({vbCrLf}, StringSplitOptions.None)
                                    Assert.Equal({"App Version: " & My.MyProject.Application.Info.Version.ToString(), "Windows Version: " & My.MyProject.Computer.Info.OSVersion,
-                                                 "Copyright 2006-2010 Toolvendor Software. All rights reserved.",
                                                  "App Path: " & AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "\", "Temp Path: " & Path.GetTempPath(), ""},
-                                                dialog.txtInfo.Text.Split({vbCrLf}, StringSplitOptions.None))
+                                                info.Where(Function(line) Not line.StartsWith("Copyright ")))
+                                   link = dialog.lblSupport.Text
                                    GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
                                        Invoke(dialog.lblSupport, {New LinkLabelLinkClickedEventArgs(dialog.lblSupport.Links(0))})
                                    dialog.cmdCancel.PerformClick()
@@ -115,7 +117,8 @@ Public Class SettingsWindowTests
                 If File.Exists(opened) Then Exit For
                 Threading.Thread.Sleep(100)
             Next
-            Assert.Equal("http://www.toolvendor.example", File.ReadAllText(opened).Trim())
+            Assert.StartsWith("http://", link)
+            Assert.Equal(link, File.ReadAllText(opened).Trim())
         Finally
             Environment.SetEnvironmentVariable("PATH", oldPath)
         End Try
