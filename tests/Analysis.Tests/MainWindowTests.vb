@@ -195,7 +195,7 @@ Public Class MainWindowTests
     Public Sub ExitClosesBothWindows()
         Start()
         Run(Sub()
-                InSettings(Sub() MainForm.ServicesToolStripMenuItem.PerformClick(), Sub(dialog) dialog.cmdCancel.PerformClick())
+                InSettings(AddressOf OpenSettings, Sub(dialog) dialog.cmdCancel.PerformClick())
                 MainForm.ExitToolStripMenuItem.PerformClick()
                 Assert.True(My.MyProject.Forms.m_FirewallLogForm.IsDisposed)
                 Assert.True(My.MyProject.Forms.m_SettingsForm Is Nothing OrElse Not My.MyProject.Forms.m_SettingsForm.Visible)

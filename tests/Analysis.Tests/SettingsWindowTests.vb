@@ -1,10 +1,6 @@
 <Collection("forms")>
 Public Class SettingsWindowTests
 
-    Private Shared Sub OpenSettings()
-        MainForm.ServicesToolStripMenuItem.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub OkSavesTheLogCancelKeepsItAndAnEmptyPathDisablesRun()
         Start()

@@ -85,6 +85,11 @@ Friend Module Ui
         If dialogFailure IsNot Nothing Then Throw New TargetInvocationException(dialogFailure.Message, dialogFailure)
     End Sub
 
+    ''' <summary>Edit > Settings.</summary>
+    Public Sub OpenSettings()
+        MainForm.ServicesToolStripMenuItem.PerformClick()
+    End Sub
+
     Private Sub CloseDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If form.Visible AndAlso form.GetType().Name = "MessageBoxForm" Then
@@ -136,7 +141,7 @@ Friend Module Ui
     ''' Edit > Settings: types the log's path, does the rest of the work given, and presses OK.
     ''' </summary>
     Public Sub Configure(ByVal logPath As String, Optional ByVal more As Action(Of SettingsForm) = Nothing)
-        Run(Sub() InSettings(Sub() MainForm.ServicesToolStripMenuItem.PerformClick(),
+        Run(Sub() InSettings(AddressOf OpenSettings,
                              Sub(dialog)
                                  dialog.txtLogName.Text = logPath
                                  If more IsNot Nothing Then more(dialog)
