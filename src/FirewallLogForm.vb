@@ -517,7 +517,7 @@ Public Class FirewallLogForm
         ' The result has one suggestion row per distinct port and note pair.
         Dim grQuery = From row In tblBase2
                       Join svc In tblServices On row("Protocol") & "-" & row("Dst-port") Equals svc("Protocol-Port")
-                      Where svc.Item("Notes") IsNot ""
+                      Where svc.Item("Notes").ToString <> ""
                       Group By key = row("Dst-port"), note = svc("Notes")
                       Into total = Count()
                       Select New With {.port = key, .total = total, .notes = note}
@@ -713,7 +713,7 @@ Public Class FirewallLogForm
             Refresh()
             pnlMain.Visible = True
         Catch ex As Exception
-            If Err.Number = 5 Then
+            If TypeOf ex Is UnauthorizedAccessException Then
                 MessageBox.Show("Warning: You do not have permission to access the configured log file. To resolve this:" & vbNewLine & vbNewLine & "a) Grant yourself permssion to the configured log file location" & vbNewLine & vbNewLine & "  OR" & vbNewLine & vbNewLine & "b) Copy the log file to a readable location, and change it in Settings" & vbNewLine & vbNewLine & "  OR" & vbNewLine & vbNewLine & "c) Run this application as an Administrator")
             Else
                 MessageBox.Show("Error: " & ex.Message)
@@ -751,7 +751,7 @@ Public Class FirewallLogForm
         hostname = ""
         Dim parsedIP As System.Net.IPAddress = Nothing
 
-        If strIP.IndexOf(".", 0) > 1 AndAlso System.Net.IPAddress.TryParse(strIP, parsedIP) Then
+        If strIP.IndexOf(".", 0) > 0 AndAlso System.Net.IPAddress.TryParse(strIP, parsedIP) Then
 
             Cursor = Cursors.WaitCursor
 
