@@ -10,9 +10,9 @@ Public Class FirewallLogForm
 
     Public AppDirectory As String = Application.StartupPath & "\"
     Public ScrollBarWidth As Integer = SystemInformation.VerticalScrollBarWidth
-    Public Const FlagOne As Integer = 1
-    Public Const FlagTwo As Integer = 2
-    Public Const FlagEight As Integer = 8
+    Public Const ForReading As Integer = 1
+    Public Const ForWriting As Integer = 2
+    Public Const ForAppending As Integer = 8
     Private exclusionList As String = ""
     Public TempDirectory As String = System.IO.Path.GetTempPath
 

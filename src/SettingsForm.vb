@@ -90,7 +90,7 @@ Public Class SettingsForm
             Proc.Close()
 
             'build output
-            objNetshFile = objNETSH.OpenTextFile(TempFile, 1, False)
+            objNetshFile = objNETSH.OpenTextFile(TempFile, FirewallLogForm.ForReading, False)
             Do Until objNetshFile.AtEndOfStream = True
                 strLine = objNetshFile.ReadLine
 
