@@ -90,7 +90,7 @@ Public Class FirewallLogForm
     ''' <remarks></remarks>
     Private tblResult4 As New DataTable
 
-    Private Sub Form1_FileOk(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         pnlMain.Visible = False
         ToolStripStatusLabel2.Visible = False
@@ -739,7 +739,7 @@ Public Class FirewallLogForm
         My.Forms.SettingsForm.ShowDialog()
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picSuggestions.Click
+    Private Sub picSuggestions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picSuggestions.Click
         My.Forms.SettingsForm.TabControl1.SelectedTab = My.Forms.SettingsForm.TabPage4
         My.Forms.SettingsForm.ShowDialog()
     End Sub
