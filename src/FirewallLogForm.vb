@@ -355,18 +355,18 @@ Public Class FirewallLogForm
             ' "Src-port" resolve to Protocol, Path and Src-Port. The port key is Protocol &
             ' Src-Port & "-" & Dst-Port, with no separator after the protocol. It must match the
             ' strings added to PortExclusions.
-            Dim qTmp5 = (From item In tblBase1.AsEnumerable
-                         Where (Not ProtocolExclusions.Contains(item.Item("protocol")) _
-                                And Not DirectionExclusions.Contains(item.Item("path")) _
-                                And Not ActionExclusions.Contains(item.Item("action")) _
-                                And Not PortExclusions.Contains(item.Item("Protocol") & item.Item("Src-port") & "-" & item.Item("Dst-port")) _
-                                ) Select item).Distinct()
+            Dim filteredRows = (From item In tblBase1.AsEnumerable
+                                Where (Not ProtocolExclusions.Contains(item.Item("protocol")) _
+                                       And Not DirectionExclusions.Contains(item.Item("path")) _
+                                       And Not ActionExclusions.Contains(item.Item("action")) _
+                                       And Not PortExclusions.Contains(item.Item("Protocol") & item.Item("Src-port") & "-" & item.Item("Dst-port")) _
+                                       ) Select item).Distinct()
 
             ' CopyToDataTable throws when no row passes the filter, for example on an empty log or
             ' when everything is excluded. The catch below then shows its message, tblBase2 keeps
             ' the previous run's rows, and the "(Analysing ...)" count is not appended. On success
             ' the field points to a new table, not the one registered in myDataset.
-            tblBase2 = qTmp5.CopyToDataTable
+            tblBase2 = filteredRows.CopyToDataTable
 
             Dim rowCountRes As Integer = tblBase2.Rows.Count
             ' Example: excluding UDP and DHCP with 120 of 450 rows left gives " UDP, DHCP,
@@ -389,8 +389,7 @@ Public Class FirewallLogForm
         ' Clear up the resulting tables 
         tblResult1.Clear()
 
-        ' Read the filtered log and the services
-        Dim logTable = tblBase2.AsEnumerable
+        ' Read the services
         Dim services = tblServices.AsEnumerable
 
         ' Start with logtable
@@ -406,11 +405,11 @@ Public Class FirewallLogForm
             ' Compares trimmed strings and keeps the first matching description. With no match the
             ' Description cell is "". A key such as "TCP-443" must match the Protocol-Port field
             ' of db-services.txt.
-            Dim skipcond = "" : For Each thisDesc In (From row In services Where item.protoport.ToString.Trim.Equals(row.Item("Protocol-Port").ToString.Trim) Select row("Description") Take 1)
-                skipcond = thisDesc.ToString
+            Dim serviceDescription = "" : For Each thisDesc In (From row In services Where item.protoport.ToString.Trim.Equals(row.Item("Protocol-Port").ToString.Trim) Select row("Description") Take 1)
+                serviceDescription = thisDesc.ToString
             Next
 
-            tblResult1.Rows.Add(item.protoport, item.packetcount, skipcond)
+            tblResult1.Rows.Add(item.protoport, item.packetcount, serviceDescription)
 
         Next item
 
